@@ -124,11 +124,11 @@ Partial Public Class frmMain
         End If
 
     End Sub
-    Private Sub tabDWM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tabDWM_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabDWM.Click
 
     End Sub
 
-    Private Sub tabDWM_Layout(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LayoutEventArgs)
+    Private Sub tabDWM_Layout(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles tabDWM.Layout
         ' Update UI
         If DWMkey Is Nothing Then
             Return
@@ -176,7 +176,7 @@ Partial Public Class frmMain
 
 
     Private Sub chkDWMMachineCheck_CheckedChanged(ByVal sender As Object, _
-                                                  ByVal e As System.EventArgs)
+                                                  ByVal e As System.EventArgs) Handles chkDWMMachineCheck.CheckedChanged
         If DWMkey IsNot Nothing Then
             DWMkey.SetValue("EnableMachineCheck", IIf(chkDWMMachineCheck.Checked, 0, 1))
         End If
@@ -190,7 +190,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cmdStartDWM_Click(ByVal sender As Object, _
-                                                   ByVal e As System.EventArgs)
+                                                   ByVal e As System.EventArgs) Handles cmdStartDWM.Click
         ' This runs on the UI thread, so the form is blocked until the restart ends. The button
         ' and cursor are restored on every path.
         cmdStartDWM.Text = "Please wait..."
@@ -239,7 +239,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub chkDWMStartup_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkDWMStartup_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkDWMStartup.CheckedChanged
         Try
             ' Failures are ignored, so the checkbox can disagree with the registry until the tab
             ' is laid out again.
@@ -274,7 +274,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub chkLimitCoolSwitch_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub chkLimitCoolSwitch_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkLimitCoolSwitch.CheckedChanged
         If DWMkey IsNot Nothing Then
             If chkLimitCoolSwitch.Checked Then
                 nudLimitCoolSwitchCount.Enabled = True
@@ -298,7 +298,7 @@ Partial Public Class frmMain
             DWMkey.SetValue("UseNonSeperableBlur", IIf(chkNonSeparableBlur.Checked, 1, 0))
         End If
     End Sub
-    Private Sub lnkColorization_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkColorization_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkColorization.LinkClicked
         ' A random name in the temp folder keeps repeated clicks from colliding on one shortcut
         ' file.
         Dim lnkPath As String = System.IO.Path.GetTempPath() & System.IO.Path.GetRandomFileName() & ".lnk"
@@ -312,7 +312,7 @@ Partial Public Class frmMain
         System.IO.File.Delete(lnkPath)
     End Sub
 
-    Private Sub lnkColorDialog_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkColorDialog_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkColorDialog.LinkClicked
         Shell("control color", AppWinStyle.MinimizedFocus)
     End Sub
 
@@ -328,7 +328,7 @@ Partial Public Class frmMain
         trkMagnification.Value = 100
     End Sub
 
-    Private Sub cmdScalingRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdScalingRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdScalingRun.Click
         If txtScalingRun.Text.Length > 0 Then
             Try
                 Process.Start(txtScalingRun.Text)
@@ -339,7 +339,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub tabUAP_Layout(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LayoutEventArgs)
+    Private Sub tabUAP_Layout(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LayoutEventArgs) Handles tabUAP.Layout
         If Policieskey Is Nothing Then
             Return
         End If
@@ -423,7 +423,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub cmdUserToAdmin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdUserToAdmin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdUserToAdmin.Click
         If Not HasAdminAccess Then Return
         If lstUsers.SelectedIndex = -1 Then
             Return
@@ -443,7 +443,7 @@ Partial Public Class frmMain
 
 
     End Sub
-    Private Sub cmdAdminToUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAdminToUser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAdminToUser.Click
         If Not HasAdminAccess Then Return
         If lstAdministrators.SelectedIndex = -1 Then
             Return
@@ -469,7 +469,7 @@ Partial Public Class frmMain
         lstUsers.Items.Add(user)
 
     End Sub
-    Private Sub lstUsers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub lstUsers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstUsers.SelectedIndexChanged
 
         cmdUserToAdmin.Enabled = (lstUsers.SelectedIndex > -1)
     End Sub
@@ -479,13 +479,13 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub lnkUserAccounts_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkUserAccounts_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkUserAccounts.LinkClicked
         Shell("control userpasswords2", AppWinStyle.MinimizedFocus)
     End Sub
-    Private Sub lnkSecurityPolicy_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub lnkSecurityPolicy_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkSecurityPolicy.LinkClicked
         Shell("explorer " & Environment.SystemDirectory & "\secpol.msc", AppWinStyle.MinimizedFocus)
     End Sub
-    Private Sub listEnvironmentUser_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub listEnvironmentUser_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles listEnvironmentUser.MouseMove
         ' While the edit box has focus, hovering does not move it away from the item being edited.
         If Not txtEnvironmentUserValueEdit.Focused Then
             Dim hit As ListViewHitTestInfo = listEnvironmentUser.HitTest(e.Location)
@@ -497,7 +497,7 @@ Partial Public Class frmMain
 
     End Sub
 
-    Private Sub listEnvironmentUser_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub listEnvironmentUser_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listEnvironmentUser.SelectedIndexChanged
         For Each itemIndex As Integer In listEnvironmentUser.SelectedIndices
             If itemIndex <> -1 Then
                 ' Only the first sub-item, the key column, of each selected row is passed on. Exit
@@ -534,7 +534,7 @@ Partial Public Class frmMain
     End Sub
 
 
-    Private Sub txtEnvironmentUserValueEdit_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtEnvironmentUserValueEdit_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEnvironmentUserValueEdit.KeyPress
         ' KeyPress fires before the character is inserted, so clearing a lone space or the
         ' placeholder here leaves only the typed key in the box.
         If txtEnvironmentUserValueEdit.Text = " " OrElse _
@@ -543,7 +543,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub txtEnvironmentSystemValueEdit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub txtEnvironmentSystemValueEdit_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtEnvironmentSystemValueEdit.KeyPress
         If txtEnvironmentSystemValueEdit.Text = " " OrElse _
             txtEnvironmentSystemValueEdit.Text = STR_ADD_SETTING Then
             txtEnvironmentSystemValueEdit.Text = ""

@@ -15,7 +15,7 @@ Partial Public Class frmMain
 
 #Region "Events"
 #Region "Environment Variables"
-    Private Sub txtEnvironmentUserValueEdit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtEnvironmentUserValueEdit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEnvironmentUserValueEdit.LostFocus
         txtEnvironmentUserValueEdit.Visible = False
 
         Dim SelectedValue As String = txtEnvironmentUserValueEdit.Text
@@ -33,7 +33,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub listEnvironmentSystem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub listEnvironmentSystem_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles listEnvironmentSystem.MouseMove
         ' Hovering moves the editor between cells, but never while the editor has focus, or typing
         ' would be interrupted.
         If txtEnvironmentSystemValueEdit.Focused Then Exit Sub
@@ -44,7 +44,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub listEnvironmentSystem_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub listEnvironmentSystem_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listEnvironmentSystem.SelectedIndexChanged
         For Each Index As Integer In listEnvironmentSystem.SelectedIndices
             If Index = -1 Then Continue For
             For Each Item As ListViewItem.ListViewSubItem In listEnvironmentSystem.Items(Index).SubItems
@@ -79,18 +79,18 @@ Partial Public Class frmMain
         End With
     End Sub
 
-    Private Sub listEnvironmentSystem_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub listEnvironmentSystem_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles listEnvironmentSystem.MouseLeave
 
     End Sub
 
-    Private Sub listEnvironment_ViewportScrolling()
+    Private Sub listEnvironment_ViewportScrolling() Handles listEnvironmentUser.ViewportScrolling, listEnvironmentSystem.ViewportScrolling
         ' Both editors are hidden while scrolling, because the cell bounds they were placed at no
         ' longer match.
         txtEnvironmentUserValueEdit.Visible = False
         txtEnvironmentSystemValueEdit.Visible = False
     End Sub
 
-    Private Sub txtEnvironmentSystemValueEdit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtEnvironmentSystemValueEdit_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEnvironmentSystemValueEdit.LostFocus
         txtEnvironmentSystemValueEdit.Visible = False
 
         Dim SelectedValue As String = txtEnvironmentSystemValueEdit.Text
@@ -178,7 +178,7 @@ Partial Public Class frmMain
         UpdateEnvironmentListviews(Target)
     End Sub
 
-    Private Sub listEnvironmentEither_SystemColorsChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub listEnvironmentEither_SystemColorsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles listEnvironmentUser.SystemColorsChanged, listEnvironmentSystem.SystemColorsChanged
         ' The placeholder row is greyed again after a system colour change. This assumes an item
         ' keyed STR_ADD_SETTING is always in the list.
         CType(sender, ListView).Items(STR_ADD_SETTING).ForeColor = Color.FromKnownColor(KnownColor.GrayText)
@@ -186,7 +186,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "IE"
-    Private Sub cmdIERemoveSearchEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdIERemoveSearchEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIEDeleteSearchEngine.Click
         If clbIESearchEngines.SelectedIndex = -1 Then Exit Sub
 
         Dim SearchEngineName As String = clbIESearchEngines.SelectedItem.ToString
@@ -209,7 +209,7 @@ Partial Public Class frmMain
         clbIESearchEngines.Items.RemoveAt(clbIESearchEngines.SelectedIndex)
     End Sub
 
-    Private Sub cmdIEAddSearchEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdIEAddSearchEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIENewSearchEngine.Click
         Dim SearchEngineName As String = InputBox("What is the name of this search engine?")
         If SearchEngineName.Length = 0 Then Exit Sub
 
@@ -288,14 +288,14 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub clbIESearchEngines_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub clbIESearchEngines_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbIESearchEngines.SelectedIndexChanged
         ' Delete is only enabled while an item is selected.
         cmdIEDeleteSearchEngine.Enabled = (clbIESearchEngines.SelectedIndex > -1)
     End Sub
 #End Region
 
 #Region "Linklabels"
-    Private Sub linkTweakVista_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs)
+    Private Sub linkTweakVista_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles linkTweakVista.LinkClicked
         ' The label's own text is handed to the shell, so it must stay a valid URL.
         Process.Start(linkTweakVista.Text)
     End Sub
