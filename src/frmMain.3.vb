@@ -238,11 +238,16 @@ Partial Public Class frmMain
 
         Dim Engine As RegistryKey
         If ExistingIndex > -1 Then
-            Engine = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\SearchScopes\" & clbIESearchEngines.SelectedValue.ToString, True)
-            Engine.SetValue(Nothing, SearchEngineName)
-            Engine.SetValue("DisplayName", SearchEngineName)
-            Engine.SetValue("URL", SearchEngineUrl)
-            Engine.Close()
+            ' Only a ticked engine has a SearchScopes key. The saved URL is the one written when the
+            ' engine is ticked again, and it is kept between runs.
+            If clbIESearchEngines.GetItemChecked(ExistingIndex) Then
+                Engine = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Internet Explorer\SearchScopes\" & SearchEngineGUIDs(clbIESearchEngines.SelectedItem.ToString), True)
+                Engine.SetValue(Nothing, SearchEngineName)
+                Engine.SetValue("DisplayName", SearchEngineName)
+                Engine.SetValue("URL", SearchEngineUrl)
+                Engine.Close()
+            End If
+            My.Settings.SearchEngineURLs(My.Settings.SearchEngineNames.IndexOf(clbIESearchEngines.SelectedItem.ToString)) = SearchEngineUrl
         Else
             ' The name and URL must be stored before the item is checked, because checking it
             ' raises ItemCheck, which looks the URL up by name.

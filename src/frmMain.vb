@@ -103,11 +103,11 @@ Partial Public Class frmMain
                 End If
 
                 'Add ShortDisplayName to list
-                'There's a bug in here: the default value is blank! Must use DisplayName instead...
                 Dim NameValue As Object = SearchEngineSubKey.GetValue(Nothing)
 
-                ' When the default value is missing, DisplayName is tried next.
-                If NameValue Is Nothing Then
+                ' Internet Explorer leaves the default value blank, so when it is missing or blank,
+                ' DisplayName is tried next.
+                If NameValue Is Nothing OrElse NameValue.ToString.Length = 0 Then
 
                     NameValue = SearchEngineSubKey.GetValue("DisplayName")
 
