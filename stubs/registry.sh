@@ -4,6 +4,9 @@
 # /etc/mono/registry, in lower-case folders, one a key), each only where it is absent:
 #   SOFTWARE\Microsoft\Windows NT\CurrentVersion  CurrentBuildNumber  string  5270
 #   System\CurrentControlSet\Services\UxSms       Start               DWORD   2
+#   SAM\Groups\Administrators                     Members             string array  Administrator
+#   SAM\Groups\Users                              Members             string array  the user who runs this
+# The last two are the local groups that stubs/DirectoryServices stands in for.
 set -e
 machine="${MONO_REGISTRY_PATH:-/etc/mono/registry}/LocalMachine"
 
@@ -18,3 +21,5 @@ add_value() {
 
 add_value "software/microsoft/windows nt/currentversion" CurrentBuildNumber string 5270
 add_value "system/currentcontrolset/services/uxsms" Start int 2
+add_value "sam/groups/administrators" Members string-array "<string>Administrator</string>"
+add_value "sam/groups/users" Members string-array "<string>$(id -un)</string>"
