@@ -31,4 +31,14 @@ Public Class DwmTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub RestartDwmReturnsWithItsButtonBack()
+        Using Main As frmMain = ShowMain()
+            ShowTab(Main, Main.tabDWM)
+            Main.cmdStartDWM.PerformClick()
+            Assert.True(Main.cmdStartDWM.Enabled)
+            Assert.Equal("Restart DWM", Main.cmdStartDWM.Text)
+        End Using
+    End Sub
+
 End Class

@@ -36,4 +36,31 @@ Public Class UapTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ArrowsMoveUsersBetweenTheGroupsThatTheStoreHolds()
+        Dim Groups As RegistryKey = Registry.LocalMachine.CreateSubKey("SAM\Groups")
+        Dim Administrators As RegistryKey = Groups.CreateSubKey("Administrators")
+        Dim Users As RegistryKey = Groups.CreateSubKey("Users")
+        Administrators.SetValue("Members", {"Administrator"})
+        Users.SetValue("Members", {"alice", "bob"})
+
+        Using Main As frmMain = ShowMain()
+            ShowTab(Main, Main.tabUAP)
+            Assert.Equal({"Administrator"}, Main.lstAdministrators.Items.Cast(Of String))
+            Assert.Equal({"alice", "bob"}, Main.lstUsers.Items.Cast(Of String))
+
+            Main.lstUsers.SelectedItem = "bob"
+            Main.cmdUserToAdmin.PerformClick()
+            Assert.Equal({"Administrator", "bob"}, Main.lstAdministrators.Items.Cast(Of String))
+            Assert.Equal({"Administrator", "bob"}, Administrators.GetValue("Members"))
+            Assert.Equal({"alice"}, Users.GetValue("Members"))
+
+            Main.lstAdministrators.SelectedItem = "bob"
+            Main.cmdAdminToUser.PerformClick()
+            Assert.Equal({"alice", "bob"}, Main.lstUsers.Items.Cast(Of String))
+            Assert.Equal({"Administrator"}, Administrators.GetValue("Members"))
+            Assert.Equal({"alice", "bob"}, Users.GetValue("Members"))
+        End Using
+    End Sub
+
 End Class
