@@ -43,4 +43,21 @@ Public Class IeSearchTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ReplacingAnEngineRewritesItsKeyAndSavedUrl()
+        Dim Provider As RegistryKey = Registry.CurrentUser.CreateSubKey(SEARCH_SCOPES & "\{0633EE93-D776-472f-A0FF-E1416B8B2E3A}")
+        Provider.SetValue("DisplayName", "Live Search")
+        Provider.SetValue("URL", "http://live.example/?q={searchTerms}")
+
+        Using Main As frmMain = ShowMain()
+            ShowTab(Main, Main.tabIESearch)
+            AnswerDialogs("Live Search", "Yes", "http://live.example/results?q=TweakVista&go=1", Nothing)
+            Main.cmdIENewSearchEngine.PerformClick()
+            Assert.Equal({"Live Search"}, Main.clbIESearchEngines.CheckedItems.Cast(Of String))
+        End Using
+        Assert.Equal({"http://live.example/results?q={searchTerms}&go=1"}, Settings.SearchEngineURLs.Cast(Of String))
+        Assert.Equal("http://live.example/results?q={searchTerms}&go=1", Registry.CurrentUser.OpenSubKey(SEARCH_SCOPES & "\{0633EE93-D776-472f-A0FF-E1416B8B2E3A}").GetValue("URL"))
+        Assert.Equal({"http://live.example/results?q={searchTerms}&go=1"}, Settings.SearchEngineURLs.Cast(Of String))
+    End Sub
+
 End Class
