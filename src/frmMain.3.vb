@@ -227,12 +227,12 @@ Partial Public Class frmMain
 
         ' Each spelling of the sample query becomes the {searchTerms} template token. For example,
         ' "...?q=TweakVista&x=1" becomes "...?q={searchTerms}&x=1". Replace is case-sensitive,
-        ' hence the separate variants.
+        ' hence the separate variants; the quoted one goes first, before its quotes are left behind.
+        SearchEngineUrl = SearchEngineUrl.Replace("'TweakVista'", "{searchTerms}")
         SearchEngineUrl = SearchEngineUrl.Replace("TweakVista", "{searchTerms}")
         SearchEngineUrl = SearchEngineUrl.Replace("Tweak Vista", "{searchTerms}")
         SearchEngineUrl = SearchEngineUrl.Replace("tweakvista", "{searchTerms}")
         SearchEngineUrl = SearchEngineUrl.Replace("tweak vista", "{searchTerms}")
-        SearchEngineUrl = SearchEngineUrl.Replace("'TweakVista'", "{searchTerms}")
         SearchEngineUrl = InputBox("TweakVista has determined the following query string for this search engine. Please adjust if desired, then press OK to continue.", "Search Query Determined", SearchEngineUrl)
         If SearchEngineUrl.Length = 0 Then Exit Sub
 

@@ -94,6 +94,7 @@ Partial Public Class frmMain
                 If URLValue Is Nothing Then
 
                     'No URL value, don't use this provider
+                    SearchEngineSubKey.Close()
                     Continue For
 
                 Else
@@ -150,6 +151,8 @@ Partial Public Class frmMain
                 SearchEngineSubKey.Close()
 
             Next SearchEngineGUID
+
+            SearchEngineKey.Close()
 
         End If
 
