@@ -138,7 +138,9 @@ Partial Public Class frmMain
         Try
             ' Start 2 means automatic and 3 means manual, and an absent value reads as manual. A
             ' missing service key makes OpenSubKey return Nothing, which lands in the catch.
-            chkDWMStartup.Checked = (2 = DirectCast(Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Services\UxSms", False).GetValue("Start", 3), Integer))
+            Dim UxSmsKey As RegistryKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Services\UxSms", False)
+            chkDWMStartup.Checked = (2 = DirectCast(UxSmsKey.GetValue("Start", 3), Integer))
+            UxSmsKey.Close()
         Catch ex As Exception
             chkDWMStartup.Enabled = False
         End Try
@@ -213,15 +215,16 @@ Partial Public Class frmMain
 
                 Dim startinfo As ProcessStartInfo = New ProcessStartInfo()
                 startinfo.CreateNoWindow = True
-                startinfo.FileName = Environment.CurrentDirectory & "\UxSsRestart.exe"
-                ' The backup tool is looked up in the current directory and given up to 30
-                ' seconds. Running past that timeout is not reported as a failure.
+                startinfo.FileName = Application.StartupPath & "\UxSsRestart.exe"
+                ' The backup tool is looked up beside the program and given up to 30 seconds.
+                ' Running past that timeout is not reported as a failure.
                 Process.Start(startinfo).WaitForExit(30000)
             Catch ex2 As Exception
                 MsgBox("Unable to restart DWM. You may have to logoff, or run UxSsRestart.exe with Admin credentials." & vbCrLf & vbCrLf & _
                         "Primary method failure: " & ex.Message & vbCrLf & "Backup method failure: " & ex2.Message, MsgBoxStyle.Exclamation Or MsgBoxStyle.OkOnly, "Unable to Restart DWM")
             End Try
         End Try
+        uxsms.Dispose()
         Cursor.Current = Cursors.Default
         cmdStartDWM.Enabled = True
         cmdStartDWM.Text = "Restart DWM"
@@ -243,7 +246,9 @@ Partial Public Class frmMain
         Try
             ' Failures are ignored, so the checkbox can disagree with the registry until the tab
             ' is laid out again.
-            Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Services\UxSms", True).SetValue("Start", IIf(chkDWMStartup.Checked, 2, 3))
+            Dim UxSmsKey As RegistryKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Services\UxSms", True)
+            UxSmsKey.SetValue("Start", IIf(chkDWMStartup.Checked, 2, 3))
+            UxSmsKey.Close()
         Catch ex As Exception
 
         End Try
@@ -307,7 +312,7 @@ Partial Public Class frmMain
         lnkStream.Close()
         ' Shell waits for explorer to return, and the extra second gives the shell time to read
         ' the shortcut before the temporary file is deleted.
-        Shell("explorer " & lnkPath, AppWinStyle.Hide, True)
+        Shell("explorer """ & lnkPath & """", AppWinStyle.Hide, True)
         Thread.Sleep(1000)
         System.IO.File.Delete(lnkPath)
     End Sub
@@ -435,11 +440,11 @@ Partial Public Class frmMain
             ' Both calls share one Try, so a failed Remove skips the Add.
             UsersGroup.Invoke("Remove", New Object() {"WinNT://" + Environment.MachineName + "/" + user})
             AdminGroup.Invoke("Add", New Object() {"WinNT://" + Environment.MachineName + "/" + user})
+            lstUsers.Items.RemoveAt(lstUsers.SelectedIndex)
+            lstAdministrators.Items.Add(user)
         Catch ex As Exception
             MsgBox("Unable to perform this operation:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
         End Try
-        lstUsers.Items.RemoveAt(lstUsers.SelectedIndex)
-        lstAdministrators.Items.Add(user)
 
 
     End Sub
@@ -462,11 +467,11 @@ Partial Public Class frmMain
         Try
             AdminGroup.Invoke("Remove", New Object() {"WinNT://" + Environment.MachineName + "/" + user})
             UsersGroup.Invoke("Add", New Object() {"WinNT://" + Environment.MachineName + "/" + user})
+            lstAdministrators.Items.RemoveAt(lstAdministrators.SelectedIndex)
+            lstUsers.Items.Add(user)
         Catch ex As Exception
             MsgBox("Unable to perform this operation:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation)
         End Try
-        lstAdministrators.Items.RemoveAt(lstAdministrators.SelectedIndex)
-        lstUsers.Items.Add(user)
 
     End Sub
     Private Sub lstUsers_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstUsers.SelectedIndexChanged

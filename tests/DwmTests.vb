@@ -25,9 +25,9 @@ Public Class DwmTests
             Assert.Null(DWMkey.GetValue("Max3DWindows"))
 
             Main.chkDWMStartup.Checked = True
-            Assert.Equal(2, UxSms.GetValue("Start"))
+            Assert.Equal(2, Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Services\UxSms").GetValue("Start"))
             Main.chkDWMStartup.Checked = False
-            Assert.Equal(3, UxSms.GetValue("Start"))
+            Assert.Equal(3, Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Services\UxSms").GetValue("Start"))
         End Using
     End Sub
 

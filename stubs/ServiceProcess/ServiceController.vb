@@ -1,11 +1,13 @@
 ' Stand-in for the Windows service manager, which a Linux machine lacks and Mono's own
 ' ServiceController only throws for. It holds just the members that TweakVista calls: Stop and
-' Start say what they were asked to do, and to which service, and end with success.
+' Start say what they were asked to do, and to which service, and end with success; Dispose is
+' the Component's own.
 
 ''' <summary>
 ''' A service, named by ServiceName.
 ''' </summary>
 Public Class ServiceController
+    Inherits System.ComponentModel.Component
 
     Public Property ServiceName() As String
 
