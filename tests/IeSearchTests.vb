@@ -57,7 +57,6 @@ Public Class IeSearchTests
         End Using
         Assert.Equal({"http://live.example/results?q={searchTerms}&go=1"}, Settings.SearchEngineURLs.Cast(Of String))
         Assert.Equal("http://live.example/results?q={searchTerms}&go=1", Registry.CurrentUser.OpenSubKey(SEARCH_SCOPES & "\{0633EE93-D776-472f-A0FF-E1416B8B2E3A}").GetValue("URL"))
-        Assert.Equal({"http://live.example/results?q={searchTerms}&go=1"}, Settings.SearchEngineURLs.Cast(Of String))
     End Sub
 
 End Class
