@@ -164,11 +164,11 @@ Partial Public Class frmMain
             chkNonSeparableBlur.Checked = (0 = String.Compare("1", DWMkey.GetValue("UseNonSeperableBlur", "0")))
             ' Whether Max3DWindows is present is what turns the limit on. When it is absent, the
             ' checkbox and count are left as they are.
-            Dim blurCount As Object = DWMkey.GetValue("Max3DWindows")
-            If blurCount IsNot Nothing Then
+            Dim max3DWindows As Object = DWMkey.GetValue("Max3DWindows")
+            If max3DWindows IsNot Nothing Then
                 chkLimitCoolSwitch.Checked = True
                 nudLimitCoolSwitchCount.Enabled = True
-                nudLimitCoolSwitchCount.Value = CType(blurCount, Integer)
+                nudLimitCoolSwitchCount.Value = CType(max3DWindows, Integer)
             End If
             chkMinMaxAnimations.Checked = (0 = String.Compare("1", DWMkey.GetValue("Animations", "1")))
         Catch ex As Exception
@@ -328,7 +328,7 @@ Partial Public Class frmMain
         End If
     End Sub
 
-    Private Sub cmdMagnification_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdResetMagnification.Click
+    Private Sub cmdResetMagnification_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdResetMagnification.Click
         ' The reset goes through ValueChanged, which updates the label and stores 100.
         trkMagnification.Value = 100
     End Sub

@@ -186,7 +186,7 @@ Partial Public Class frmMain
 #End Region
 
 #Region "IE"
-    Private Sub cmdIERemoveSearchEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIEDeleteSearchEngine.Click
+    Private Sub cmdIEDeleteSearchEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIEDeleteSearchEngine.Click
         If clbIESearchEngines.SelectedIndex = -1 Then Exit Sub
 
         Dim SearchEngineName As String = clbIESearchEngines.SelectedItem.ToString
@@ -209,7 +209,7 @@ Partial Public Class frmMain
         clbIESearchEngines.Items.RemoveAt(clbIESearchEngines.SelectedIndex)
     End Sub
 
-    Private Sub cmdIEAddSearchEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIENewSearchEngine.Click
+    Private Sub cmdIENewSearchEngine_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdIENewSearchEngine.Click
         Dim SearchEngineName As String = InputBox("What is the name of this search engine?")
         If SearchEngineName.Length = 0 Then Exit Sub
 
