@@ -47,7 +47,7 @@ Partial Public Class frmMain
             listEnvironmentUser.Items.Clear()
             ' Row 0 is always a grey placeholder used to add a new variable.
             item = listEnvironmentUser.Items.Add(STR_ADD_SETTING)
-            item.SubItems.Add("").Name = vbNullChar & "(Add setting)"
+            item.SubItems.Add("").Name = vbNullChar & STR_ADD_SETTING
             item.SubItems(0).Name = STR_ADD_SETTING
             item.ForeColor = Color.FromKnownColor(KnownColor.GrayText)
             ' Rows follow the order of the returned dictionary, not alphabetical order.
@@ -64,7 +64,7 @@ Partial Public Class frmMain
             listEnvironmentSystem.BeginUpdate()
             listEnvironmentSystem.Items.Clear()
             item = listEnvironmentSystem.Items.Add(STR_ADD_SETTING)
-            item.SubItems.Add("").Name = vbNullChar & "(Add setting)"
+            item.SubItems.Add("").Name = vbNullChar & STR_ADD_SETTING
             item.SubItems(0).Name = STR_ADD_SETTING
             item.ForeColor = Color.FromKnownColor(KnownColor.GrayText)
             For Each setting In Environment.GetEnvironmentVariables(EnvironmentVariableTarget.Machine)
@@ -139,7 +139,7 @@ Partial Public Class frmMain
             ' Start 2 means automatic and 3 means manual, and an absent value reads as manual. A
             ' missing service key makes OpenSubKey return Nothing, which lands in the catch.
             Dim UxSmsKey As RegistryKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Services\UxSms", False)
-            chkDWMStartup.Checked = (2 = DirectCast(UxSmsKey.GetValue("Start", 3), Integer))
+            chkDWMStartup.Checked = (SERVICE_AUTO_START = DirectCast(UxSmsKey.GetValue("Start", SERVICE_DEMAND_START), Integer))
             UxSmsKey.Close()
         Catch ex As Exception
             chkDWMStartup.Enabled = False
@@ -247,7 +247,7 @@ Partial Public Class frmMain
             ' Failures are ignored, so the checkbox can disagree with the registry until the tab
             ' is laid out again.
             Dim UxSmsKey As RegistryKey = Registry.LocalMachine.OpenSubKey("System\CurrentControlSet\Services\UxSms", True)
-            UxSmsKey.SetValue("Start", IIf(chkDWMStartup.Checked, 2, 3))
+            UxSmsKey.SetValue("Start", IIf(chkDWMStartup.Checked, SERVICE_AUTO_START, SERVICE_DEMAND_START))
             UxSmsKey.Close()
         Catch ex As Exception
 
