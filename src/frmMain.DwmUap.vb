@@ -323,7 +323,7 @@ Partial Public Class frmMain
 
     Private Sub trkMagnification_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles trkMagnification.ValueChanged
         If DWMkey IsNot Nothing Then
-            lblMagnificationValue.Text = CStr(trkMagnification.Value) & "%"
+            lblMagnificationValue.Text = trkMagnification.Value & "%"
             DWMkey.SetValue("MagnificationPercent", trkMagnification.Value)
         End If
     End Sub

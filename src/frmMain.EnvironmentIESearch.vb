@@ -340,10 +340,8 @@ Partial Public Class frmMain
         ''' every other action raises ViewportScrolling.
         ''' </summary>
         Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
-            Dim wParam As IntPtr = m.WParam
-
             If m.Msg.Equals(WM_VSCROLL) Then
-                If wParam.ToInt32 = ScrollBarActions.SB_ENDSCROLL Then
+                If m.WParam.ToInt32 = ScrollBarActions.SB_ENDSCROLL Then
                     RaiseEvent ViewportScrolled()
                 Else
                     RaiseEvent ViewportScrolling()
